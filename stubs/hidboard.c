@@ -81,7 +81,7 @@ static int present(int dev) { return dev != BOARD || !noboard; }
 
 /* ---- Handles: device handles and event handles share one table ---- */
 
-#define NHANDLES 64
+#define NHANDLES 4096
 #define HBASE 0x100
 enum { FREE, DEVICE, EVENT };
 static struct slot { int kind, dev, signalled, manual; } slots[NHANDLES];
