@@ -328,10 +328,11 @@ Public Class LUTSetting
                     'value set
                 Next
                 ' The table is read back before the reset. The reset is what loads the new values
-                ' into SRAM, as the load-time message says.
+                ' into SRAM, as the load-time message says. Its handler is called directly: while
+                ' this dialog is shown, frmMain may be disabled, and PerformClick does nothing then.
                 ReadValues()
                 CALVAL.Items.Clear()
-                frmMain.uCReset.PerformClick()
+                frmMain.uCReset_Click(frmMain.uCReset, EventArgs.Empty)
             End If
 
         Catch ex As Exception
@@ -373,7 +374,7 @@ Public Class LUTSetting
                 Next
                 ReadValues()
                 CALVAL.Items.Clear()
-                frmMain.uCReset.PerformClick()
+                frmMain.uCReset_Click(frmMain.uCReset, EventArgs.Empty)
             End If
 
 

@@ -32,7 +32,7 @@ Friend Module Ui
     Private Function StartProgram() As SFP_.frmMain
         Dim shown As New ManualResetEvent(False)
         Dim main As SFP_.frmMain = Nothing
-        SetBoard("")
+        IO.File.WriteAllText(StateFile, "")
         Environment.SetEnvironmentVariable("SFP_BOARD_STATE", StateFile)
         Dim uiThread As New Thread(
             Sub()
@@ -53,9 +53,11 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' Writes the stand-in's state file: what a person has done to the board by hand.
+    ''' Writes the stand-in's state file, once the program has started with board and module in:
+    ''' what a person has done to the board by hand.
     ''' </summary>
     Public Sub SetBoard(words As String)
+        Dim started = Form
         IO.File.WriteAllText(StateFile, words)
     End Sub
 
