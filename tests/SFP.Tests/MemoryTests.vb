@@ -30,42 +30,42 @@ Public Class MemoryTests
         Assert.False(Read(Function() Form.cmdWRByte.Enabled OrElse Form.cmdWrByte2.Enabled))
     End Sub
 
+    ''' <summary>
+    ''' One byte at address 50h and a pair at 51h through the other devices' panel, written
+    ''' when data is given, else read; device is MemCom2's index.
+    ''' </summary>
+    Private Shared Function OtherDevice(device As Integer, ParamArray data() As String) As String
+        Quiet(Sub()
+                  Form.MemCom2.SelectedIndex = device
+                  Form.ByteAdd2.Text = "50"
+                  Form.Add2Byte2.Text = "51"
+                  If data.Length = 0 Then
+                      Form.cmdRD2Byte.PerformClick()
+                      Form.cmdRd2Byte2.PerformClick()
+                  Else
+                      Form.ByteData2.Text = data(0)
+                      Form.Data2ByteH2.Text = data(1)
+                      Form.Data2ByteL2.Text = data(2)
+                      Form.cmdWR2Byte.PerformClick()
+                      Form.cmdWR2Byte2.PerformClick()
+                      Form.ByteData2.Text = ""
+                      Form.Data2ByteH2.Text = ""
+                      Form.Data2ByteL2.Text = ""
+                  End If
+              End Sub)
+        Return Read(Function() Form.ByteData2.Text & " " & Form.Data2ByteH2.Text & " " & Form.Data2ByteL2.Text)
+    End Function
+
     <Fact>
     Public Sub OtherDevicesFoundByTheScanTakeBytesAndPairs()
         Assert.Empty(Initialize("othermodule"))
         Assert.Equal("Checking for I2C Addresses:" & vbLf & "Module I2C Device(s): A0 A2", Read(Function() Items(Form.List1)))
         Assert.Equal("A0 A2", Read(Function() String.Join(" ", Form.MemCom2.Items.Cast(Of Object))))
         Assert.True(Read(Function() Form.GroupBox2.Visible))
-
-        Quiet(Sub()
-                  Form.MemCom2.SelectedIndex = 1
-                  Form.ByteAdd2.Text = "50"
-                  Form.ByteData2.Text = "C3"
-                  Form.cmdWR2Byte.PerformClick()
-                  Form.Add2Byte2.Text = "51"
-                  Form.Data2ByteH2.Text = "DE"
-                  Form.Data2ByteL2.Text = "AD"
-                  Form.cmdWR2Byte2.PerformClick()
-                  Form.MemCom2.SelectedIndex = 0
-                  Form.ByteAdd2.Text = "50"
-                  Form.ByteData2.Text = "3C"
-                  Form.cmdWR2Byte.PerformClick()
-                  Form.MemCom2.SelectedIndex = 1
-                  Form.ByteAdd2.Text = "50"
-                  Form.ByteData2.Text = ""
-                  Form.cmdRD2Byte.PerformClick()
-                  Form.Add2Byte2.Text = "51"
-                  Form.Data2ByteH2.Text = ""
-                  Form.Data2ByteL2.Text = ""
-                  Form.cmdRd2Byte2.PerformClick()
-              End Sub)
-        Assert.Equal("C3 DE AD", Read(Function() Form.ByteData2.Text & " " & Form.Data2ByteH2.Text & " " & Form.Data2ByteL2.Text))
-        Quiet(Sub()
-                  Form.MemCom2.SelectedIndex = 0
-                  Form.ByteAdd2.Text = "50"
-                  Form.cmdRD2Byte.PerformClick()
-              End Sub)
-        Assert.Equal("3C", Read(Function() Form.ByteData2.Text))
+        OtherDevice(1, "C3", "DE", "AD")
+        OtherDevice(0, "3C", "BE", "EF")
+        Assert.Equal("C3 DE AD", OtherDevice(1))
+        Assert.Equal("3C BE EF", OtherDevice(0))
     End Sub
 
     <Fact>

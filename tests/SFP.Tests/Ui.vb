@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Runtime.InteropServices
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
