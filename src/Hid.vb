@@ -6,7 +6,6 @@
 ''' </summary>
 Friend Class Hid
 
-    Private Const HIDP_STATUS_SUCCESS As Integer = &H110000
     Private Const WAIT_OBJECT_0 As Integer = 0
     ''' <summary>
     ''' How long an interrupt read waits for a report before it is cancelled.
@@ -31,9 +30,9 @@ Friend Class Hid
 
     Public Function GetDeviceCapabilities(ByVal hidHandle As Integer) As HIDP_CAPS
         Dim preparsedData As IntPtr
-        Dim caps As HIDP_CAPS
+        Dim caps As New HIDP_CAPS
         If HidD_GetPreparsedData(hidHandle, preparsedData) Then
-            If HidP_GetCaps(preparsedData, caps) <> HIDP_STATUS_SUCCESS Then caps = Nothing
+            HidP_GetCaps(preparsedData, caps)
             HidD_FreePreparsedData(preparsedData)
         End If
         Return caps
