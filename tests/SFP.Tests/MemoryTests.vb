@@ -11,12 +11,8 @@ Public Class MemoryTests
         Assert.Equal("A5", ReadByteAt(1, "90"))
         Assert.Equal("5A", ReadByteAt(0, "90"))
 
+        WritePairs(1, &H91, &H12, &H34)
         Quiet(Sub()
-                  Form.MemCom.SelectedIndex = 1
-                  Form.Add2Byte.Text = "91"
-                  Form.Data2ByteH.Text = "12"
-                  Form.Data2ByteL.Text = "34"
-                  Form.cmdWrByte2.PerformClick()
                   Form.Data2ByteH.Text = ""
                   Form.Data2ByteL.Text = ""
                   Form.cmdRdByte2.PerformClick()

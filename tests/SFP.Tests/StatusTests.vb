@@ -3,19 +3,6 @@
 ''' </summary>
 Public Class StatusTests
 
-    Private Shared Sub WritePairs(table As Integer, address As Integer, ParamArray bytes() As Integer)
-        For i = 0 To bytes.Length - 1 Step 2
-            Dim at = Hex(address + i), high = Hex(bytes(i)), low = Hex(bytes(i + 1))
-            Quiet(Sub()
-                      Form.MemCom.SelectedIndex = table
-                      Form.Add2Byte.Text = at
-                      Form.Data2ByteH.Text = high
-                      Form.Data2ByteL.Text = low
-                      Form.cmdWrByte2.PerformClick()
-                  End Sub)
-        Next
-    End Sub
-
     <Fact>
     Public Sub MonitorsShowRawAndScaledReadings()
         Assert.Empty(Initialize(""))

@@ -159,6 +159,22 @@ Friend Module Ui
               End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Writes bytes in pairs from address on through the module memory panel's two-byte write.
+    ''' </summary>
+    Public Sub WritePairs(table As Integer, address As Integer, ParamArray bytes() As Integer)
+        For i = 0 To bytes.Length - 1 Step 2
+            Dim at = Hex(address + i), high = Hex(bytes(i)), low = Hex(bytes(i + 1))
+            Quiet(Sub()
+                      Form.MemCom.SelectedIndex = table
+                      Form.Add2Byte.Text = at
+                      Form.Data2ByteH.Text = high
+                      Form.Data2ByteL.Text = low
+                      Form.cmdWrByte2.PerformClick()
+                  End Sub)
+        Next
+    End Sub
+
     Public Function ReadByteAt(table As Integer, address As String) As String
         Quiet(Sub()
                   Form.MemCom.SelectedIndex = table
