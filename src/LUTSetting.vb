@@ -41,15 +41,15 @@ Public Class LUTSetting
             ' the returned array then replaces this one.
             ReDim Lookup(256)
             Lookup = SFP_.frmMain.readpacket(&HA0, &H0, UBound(Lookup))
-            ' Row i is shown as temperature -40 + 4*i and address 16 + i. For example, i = 5 gives
-            ' -20C at 15h. EQCAL_Click rebuilds the temperature from the list index with the same
+            ' Row i is shown as temperature -40 + 4*i and address i. For example, i = 5 gives
+            ' -20C at 5h. EQCAL_Click rebuilds the temperature from the list index with the same
             ' formula, so the two must stay in step.
             For i As Integer = 0 To UBound(Lookup) - 1
                 Select Case ComboBox1.SelectedIndex
                     Case 0
-                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Hex$(16 + i) & "h" & Chr(9) & Hex$(Lookup(i)) & "h")
+                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Hex$(i) & "h" & Chr(9) & Hex$(Lookup(i)) & "h")
                     Case 1
-                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Str(16 + i) & Chr(9) & Str(Lookup(i)))
+                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Str(i) & Chr(9) & Str(Lookup(i)))
                 End Select
             Next
 
@@ -342,6 +342,8 @@ Public Class LUTSetting
 
     Private Sub values_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles values.SelectedIndexChanged
         CALVAL.Items.Clear()
+        ' The calculated values belong to the old selection: Fill waits for a new calculation.
+        EQFILL.Enabled = False
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -40,6 +40,8 @@ Partial Friend Class frmMain
 				If MyDeviceManagement.DeviceNameMatch(m, MyDevicePathName) Then
 					List1.Items.Clear()
 					List1.Items.Add("The USB Device was disconnected")
+					' Its handles are dead: the next use looks for the board again.
+					MyDeviceDetected = False
 					UpdateT.Enabled = False
 					InitPCB.Enabled = False
 					System.Windows.Forms.Application.DoEvents()
@@ -80,6 +82,8 @@ Partial Friend Class frmMain
 
 			HidGuid = System.Guid.Empty
 			IsStarted = False
+			' The handles and notification of an earlier find are released before new ones are opened.
+			If MyDeviceDetected Then Shutdown()
 			MyDeviceDetected = False
 
 

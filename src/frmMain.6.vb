@@ -10,12 +10,13 @@ Partial Friend Class frmMain
 
 	Private Sub HexVal_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HexVal.TextChanged
 		HexVal.Text = checkvalue(HexVal.Text)
+		' Hex text above FF does not fit the Byte, so more than two digits fall back to "0".
+		If Len(HexVal.Text) > 2 Then HexVal.Text = "0"
 		' Second blocks re-entry: UpdateDV sets DecVal.Text, which fires DecVal_TextChanged, whose
 		' UpdateHV would set HexVal.Text back here.
 		If Second = False Then
 			Second = True
 			Dim S1 As Byte
-			' Hex text above FF does not fit the Byte and the assignment throws an overflow.
 			S1 = CInt("&h" & HexVal.Text)
 			UpdateDV(S1)
 			UpdateBV(S1)
@@ -31,7 +32,7 @@ Partial Friend Class frmMain
 			' Setting DecVal.Text here raises this handler again, which then sees a valid "0".
 			DecVal.Text = "0"
 		End If
-		If DecVal.Text > 255 Then
+		If DecVal.Text > 255 Or DecVal.Text < 0 Then
 			DecVal.Text = "0"
 		End If
 		If Second = False Then
@@ -206,11 +207,15 @@ Partial Friend Class frmMain
 		If Mode.SelectedIndex = 2 Then
 			Writebyte(&HA2, &H21, &H34)
 		End If
-		' No Try here, so address or data text outside 0 to 255 throws out of the click handler.
-		Writebyte(&HA2, &H1E, CByte(RADDD.Text))
-		Writebyte(&HA2, &H1F, CByte(DecVal.Text))
-		Writebyte(&HA2, &H1D, &H2C)
-		Update_Registers()
+		Try
+			' Address or data text outside 0 to 255 fails the conversion and goes to HandleException.
+			Writebyte(&HA2, &H1E, CByte(RADDD.Text))
+			Writebyte(&HA2, &H1F, CByte(DecVal.Text))
+			Writebyte(&HA2, &H1D, &H2C)
+			Update_Registers()
+		Catch ex As Exception
+			HandleException(Me.Name, ex)
+		End Try
 	End Sub
 	Private Sub Update_Registers()
 		If MyDeviceDetected = True Then
@@ -234,12 +239,12 @@ Partial Friend Class frmMain
 
 		If MyDeviceDetected = True Then
 			Bytepacket = readpacket(&HA2, 0, 23)
+			For i = 0 To 22
+				' Byte n read from &HA2 offset n goes to &HA0 offset n + 26, so offsets 0 to 22 land
+				' at 26 to 48.
+				Writebyte(&HA0, i + 26, Bytepacket(i))
+			Next
 		End If
-		For i = 0 To 22
-			' Byte n read from &HA2 offset n goes to &HA0 offset n + 26, so offsets 0 to 22 land
-			' at 26 to 48.
-			Writebyte(&HA0, i + 26, Bytepacket(i))
-		Next
 	End Sub
 	Private Sub ComboBox1_SelectedIndexChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StatusWin.SelectedIndexChanged
 		Dim BPacket(10) As Byte

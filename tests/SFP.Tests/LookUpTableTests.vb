@@ -26,9 +26,9 @@ Public Class LookUpTableTests
         WriteByteAt(0, "1", "AB")
         Dim dialog = Open()
         Assert.Equal(256, Read(Function() Lut.values.Items.Count))
-        Assert.Equal("  -36C" & vbTab & "11h" & vbTab & "ABh", Row(1))
+        Assert.Equal("  -36C" & vbTab & "1h" & vbTab & "ABh", Row(1))
         Quiet(Sub() Lut.ComboBox1.SelectedIndex = 1)
-        Assert.Equal("  -36C" & vbTab & " 17" & vbTab & " 171", Row(1))
+        Assert.Equal("  -36C" & vbTab & " 1" & vbTab & " 171", Row(1))
         Quiet(Sub() Lut.ComboBox1.SelectedIndex = 0)
 
         Quiet(Sub()
@@ -36,7 +36,7 @@ Public Class LookUpTableTests
                   Lut.TextBox1.Text = "7E"
                   Lut.Button2.PerformClick()
               End Sub)
-        Assert.Equal("  -40C" & vbTab & "10h" & vbTab & "7Eh", Row(0))
+        Assert.Equal("  -40C" & vbTab & "0h" & vbTab & "7Eh", Row(0))
         Assert.Equal("7Eh", Row(255).Split(vbTab)(2))
 
         ' Linear: 100 - 5 * X at -40 to -24 C; the first three are clamped to 255.
@@ -54,6 +54,14 @@ Public Class LookUpTableTests
         Assert.Equal({0, 1, 2}, Read(Function() Lut.CALVAL.SelectedIndices.Cast(Of Integer).ToArray()))
         Quiet(Sub() Lut.EQFILL.PerformClick())
         Assert.Equal("FFh FFh FFh F0h DCh 7Eh", String.Join(" ", Enumerable.Range(0, 6).Select(Function(i) Row(i).Split(vbTab)(2))))
+        ' Rows chosen after a calculation wait for a new one: its values are not written to them.
+        Quiet(Sub()
+                  Lut.values.SetSelected(8, True)
+                  Lut.EQCAL.PerformClick()
+                  Lut.values.SetSelected(9, True)
+                  Lut.EQFILL.PerformClick()
+              End Sub)
+        Assert.Equal("7Eh 7Eh", Row(8).Split(vbTab)(2) & " " & Row(9).Split(vbTab)(2))
 
         Quiet(Sub() Lut.Close())
         Assert.Empty(Finish(dialog))

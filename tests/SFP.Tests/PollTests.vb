@@ -31,17 +31,25 @@ Public Class PollTests
     <Fact>
     Public Sub DeviceChangeMessagesForTheBoardAreShown()
         Assert.Empty(Initialize(""))
+        SetBoard("noboard")
         Assert.Empty(DeviceChange(&H8004, BoardPath.ToUpper()))
         Assert.Equal("The USB Device was disconnected", Read(Function() Items(Form.List1)))
         Assert.False(Read(Function() Form.UpdateT.Enabled OrElse Form.InitPCB.Enabled))
+        ' The board is no longer taken as found: a button looks for it and starts no reset.
+        Quiet(Sub() Form.TXENABLE.PerformClick())
+        Assert.Equal("The USB Device was disconnected", Read(Function() Items(Form.List1)))
+        Assert.False(Read(Function() Form.InitPCB.Enabled))
 
         Assert.Empty(DeviceChange(&H8000, BoardPath.Replace("0f22", "0f23")))
         Assert.Equal("The USB Device was disconnected", Read(Function() Items(Form.List1)))
         Assert.False(Read(Function() Form.InitPCB.Enabled))
 
+        SetBoard("")
         Assert.Empty(DeviceChange(&H8000, BoardPath))
         Assert.Equal("USB Device Detected" & vbLf & "Press Initialize / Test Communications", Read(Function() Items(Form.List1)))
         Assert.True(Read(Function() Form.InitPCB.Enabled))
+        Assert.Empty(Initialize(""))
+        Assert.StartsWith("HFRD-29.0", Read(Function() Items(Form.List1)))
     End Sub
 
     <Fact>

@@ -30,10 +30,14 @@ Public Class RegisterTests
         Assert.Empty(Initialize(""))
         Quiet(Sub() Form.HexVal.Text = "1G")
         Assert.Equal("0 0", Read(Function() Form.HexVal.Text & " " & Form.DecVal.Text.Trim()))
+        Quiet(Sub() Form.HexVal.Text = "100")
+        Assert.Equal("0 0", Read(Function() Form.HexVal.Text & " " & Form.DecVal.Text.Trim()))
         Quiet(Sub() Form.DecVal.Text = "300")
         Assert.Equal("0 0", Read(Function() Form.HexVal.Text & " " & Form.DecVal.Text.Trim()))
         Quiet(Sub() Form.DecVal.Text = "x")
         Assert.Equal("0", Read(Function() Form.DecVal.Text.Trim()))
+        Quiet(Sub() Form.DecVal.Text = "-1")
+        Assert.Equal("0 0", Read(Function() Form.HexVal.Text & " " & Form.DecVal.Text.Trim()))
     End Sub
 
     <Fact>
@@ -46,6 +50,12 @@ Public Class RegisterTests
         For i = 0 To &H16
             Assert.Equal(Hex(3 + 7 * i), ReadByteAt(0, Hex(&H1A + i)))
         Next
+        ' With the board gone, the copy has nothing to read and writes nothing.
+        SetBoard("noboard")
+        DeviceChange(&H8004, BoardPath)
+        Quiet(Sub() Form.SPI_Boot.PerformClick())
+        SetBoard("")
+        DeviceChange(&H8000, BoardPath)
     End Sub
 
 End Class
