@@ -1,3 +1,6 @@
+Option Strict Off
+Option Explicit On 
+Imports VB = Microsoft.VisualBasic
 Imports System.Threading
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
