@@ -8,14 +8,14 @@ Public Class LUTSetting
     ''' Runs on every close path, so frmMain.UpdateT is enabled again however the dialog is
     ''' dismissed.
     ''' </summary>
-    Private Sub TempSetting_unLoad(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub LUTSetting_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             frmMain.UpdateT.Enabled = True
         Catch ex As Exception
             frmMain.HandleException(Me.Name, ex)
         End Try
     End Sub
-    Private Sub TempSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub LUTSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             MsgBox("The GUI will force a reset after any values are written in order to load the SRAM with the new values")
@@ -308,7 +308,7 @@ Public Class LUTSetting
             Dim temp(8) As Byte
             Dim i As Integer
             Dim count As Integer
-            Dim littleman() As Byte
+            Dim addresses() As Byte
             Dim total As Integer = UBound(Lookup)
             count = values.SelectedIndices.Count
             If count = 0 Then
@@ -320,11 +320,11 @@ Public Class LUTSetting
                 EQFILL.Enabled = False
                 ' Lets the "please wait" text paint before the writes block the UI thread.
                 System.Windows.Forms.Application.DoEvents()
-                ReDim littleman(count)
+                ReDim addresses(count)
                 For i = 0 To count - 1
-                    littleman(i) = values.SelectedIndices(i)
+                    addresses(i) = values.SelectedIndices(i)
                     ' The list index is used directly as the write address.
-                    SFP_.frmMain.Writebyte(&HA0, littleman(i), calvalue(i))
+                    SFP_.frmMain.Writebyte(&HA0, addresses(i), calvalue(i))
                     'value set
                 Next
                 ' The table is read back before the reset. The reset is what loads the new values
@@ -349,7 +349,7 @@ Public Class LUTSetting
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
             Dim count As Integer
-            Dim littleman() As Byte
+            Dim addresses() As Byte
             Dim i As Integer
             Dim value2 As Byte
             Dim total As Integer = UBound(Lookup)
@@ -368,10 +368,10 @@ Public Class LUTSetting
                     value2 = TextBox1.Text
                 Else : value2 = CByte("&h" & TextBox1.Text)
                 End If
-                ReDim littleman(count)
+                ReDim addresses(count)
                 For i = 0 To count - 1
-                    littleman(i) = values.SelectedIndices(i)
-                    SFP_.frmMain.Writebyte(&HA0, littleman(i), value2)
+                    addresses(i) = values.SelectedIndices(i)
+                    SFP_.frmMain.Writebyte(&HA0, addresses(i), value2)
                     'value set
                 Next
                 ReadValues()

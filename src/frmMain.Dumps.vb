@@ -454,7 +454,7 @@ Partial Friend Class frmMain
         Next index
     End Sub
 
-    Private Sub USRAM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RUSRAM.Click
+    Private Sub RUSRAM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RUSRAM.Click
         Dim ToPrint, Value As String
         Dim index, Count As Integer
         Dim StatusByte() As Byte

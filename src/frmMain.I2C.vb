@@ -469,7 +469,7 @@ Partial Friend Class frmMain
     Private Sub uCUpdate()
 
         Dim PwrCMD(13) As Byte
-        Dim VTX, ITX, IRX, RSSI, Temperater, IBias, VTXMon, Volt, TempB, BiasDAC As Byte
+        Dim VTX, ITX, IRX, RSSI, Temperature, IBias, VTXMon, Volt, TempB, BiasDAC As Byte
         Dim ITXdec, VDD3, TempC, VTXMond, IBiasd As Double
         Dim Current, default3 As Integer
 
@@ -481,7 +481,7 @@ Partial Friend Class frmMain
                 ' Eleven bytes starting at register &HE of device &HA2.
                 PwrCMD = readpacket(&HA2, &HE, 11)
                 TempB = PwrCMD(0)
-                Temperater = PwrCMD(1)
+                Temperature = PwrCMD(1)
                 IRX = PwrCMD(2)
                 RSSI = PwrCMD(3)
                 ITX = PwrCMD(4)
@@ -501,7 +501,7 @@ Partial Friend Class frmMain
                 VDD3 = MonToDec(ITX, VTX)
                 VTXMond = MonToDec(0, Volt)
                 IBiasd = MonToDec(VTXMon, IBias)
-                TempC = MonToDec(TempB, Temperater)
+                TempC = MonToDec(TempB, Temperature)
             End If
 
         Catch ex As Exception
@@ -743,7 +743,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub RSRAM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RLSRAM.Click
+    Private Sub RLSRAM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RLSRAM.Click
 
         Dim temp As String
         Dim RdByte() As Byte

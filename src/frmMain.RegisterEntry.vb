@@ -196,7 +196,7 @@ Partial Friend Class frmMain
 		End If
 		Calbv = binarytodec(BiV)
 	End Function
-	Private Sub Write_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BuffWrite.Click
+	Private Sub BuffWrite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BuffWrite.Click
 		' A mode index outside 0 to 2 writes no mode byte, leaving &H21 unchanged.
 		If Mode.SelectedIndex = 0 Then
 			Writebyte(&HA2, &H21, &H0)
@@ -228,7 +228,7 @@ Partial Friend Class frmMain
 			RHexVal.Text = Hex(CByte(RDecVal.Text))
 		End If
 	End Sub
-	Private Sub ComboBox1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mode.SelectedIndexChanged
+	Private Sub Mode_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mode.SelectedIndexChanged
 	End Sub
 	Private Sub SPI_Boot_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SPI_Boot.Click
 		Dim Bytepacket(17) As Byte
@@ -246,7 +246,7 @@ Partial Friend Class frmMain
 			Next
 		End If
 	End Sub
-	Private Sub ComboBox1_SelectedIndexChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StatusWin.SelectedIndexChanged
+	Private Sub StatusWin_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StatusWin.SelectedIndexChanged
 		Dim BPacket(10) As Byte
 		If StatusWin.SelectedIndex = 0 Then
 			REEPROM.Visible = False
