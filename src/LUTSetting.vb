@@ -40,7 +40,7 @@ Public Class LUTSetting
             ' This gives 257 elements, so UBound is 256 and that count is passed to readpacket;
             ' the returned array then replaces this one.
             ReDim Lookup(256)
-            Lookup = SFP_.frmMain.readpacket(&HA0, &H0, UBound(Lookup))
+            Lookup = SFP_.frmMain.readpacket(RD29EE, &H0, UBound(Lookup))
             ' Row i is shown as temperature -40 + 4*i and address i. For example, i = 5 gives
             ' -20C at 5h. EQCAL_Click rebuilds the temperature from the list index with the same
             ' formula, so the two must stay in step.
@@ -324,7 +324,7 @@ Public Class LUTSetting
                 For i = 0 To count - 1
                     addresses(i) = values.SelectedIndices(i)
                     ' The list index is used directly as the write address.
-                    SFP_.frmMain.Writebyte(&HA0, addresses(i), calvalue(i))
+                    SFP_.frmMain.Writebyte(RD29EE, addresses(i), calvalue(i))
                     'value set
                 Next
                 ' The table is read back before the reset. The reset is what loads the new values
@@ -371,7 +371,7 @@ Public Class LUTSetting
                 ReDim addresses(count)
                 For i = 0 To count - 1
                     addresses(i) = values.SelectedIndices(i)
-                    SFP_.frmMain.Writebyte(&HA0, addresses(i), value2)
+                    SFP_.frmMain.Writebyte(RD29EE, addresses(i), value2)
                     'value set
                 Next
                 ReadValues()

@@ -506,7 +506,7 @@ Partial Friend Class frmMain
 		End If
 		If MyDeviceDetected = True Then
 
-			WriteToPIC(&H0, &HA5, &H0, &H0, &H0, &H0, &H0, &H0)
+			WriteToPIC(&H0, dosoftdetach, &H0, &H0, &H0, &H0, &H0, &H0)
 			'UsbReset
 
 			sngStartTime = DateAndTime.Timer
@@ -523,7 +523,7 @@ Partial Friend Class frmMain
 
 			' Each command is followed by a one-second DoEvents wait and a new FindTheHid, so
 			' later writes use newly opened handles.
-			WriteToPIC(&H0, &HA4, &H0, &H0, &H0, &H0, &H0, &H0)
+			WriteToPIC(&H0, doreset, &H0, &H0, &H0, &H0, &H0, &H0)
 
 			sngStartTime = DateAndTime.Timer
 
@@ -607,7 +607,7 @@ Partial Friend Class frmMain
 
 			If MyDeviceDetected = True Then
 
-				WriteToPIC(&H60, 8, &HFF, 0, 0, 0, 0, 0)
+				WriteToPIC(doportbcontrol, TXENPIN, &HFF, 0, 0, 0, 0, 0)
 				List1.Items.Add("HFRD-30.1 SFP+ Host Board Found")
 
 				List1.Items.Add("Checking for Connected Module Boards")
@@ -615,7 +615,7 @@ Partial Friend Class frmMain
 
 				Application.DoEvents()
 
-				WriteToPIC(&H75, &HFF, 3, 0, 0, 0, 0, 0)
+				WriteToPIC(doportaenable, &HFF, 3, 0, 0, 0, 0, 0)
 
 				eTime = DateAndTime.Timer + 1
 
@@ -630,7 +630,7 @@ Partial Friend Class frmMain
 
 				Application.DoEvents()
 
-				WriteToPIC(&H0, &H65, 0, 0, 0, 0, 0, 0)
+				WriteToPIC(&H0, doportbread, 0, 0, 0, 0, 0, 0)
 
 				ReadPIC()
 
@@ -640,7 +640,7 @@ Partial Friend Class frmMain
 				' Bit 7 of the status byte set means no module is fitted. UpdateT stays disabled
 				' on this exit and on the no-board exit, so polling resumes only after another
 				' Initialize.
-				If ReadData(1) And &H80 Then
+				If ReadData(1) And MODABS Then
 					NoModule = True
 					List1.Items.Add("No Module Present")
 					List1.Items.Add("Insert a Module and Press 'Initialize'")
@@ -654,10 +654,10 @@ Partial Friend Class frmMain
 				'LOOP THROUGH I2C ADDRESSES
 
 				For I = 2 To 198 Step 2
-					WriteToPIC(&H0, &H20, &H24, I, &H0, &H0, &H21, &H2)
+					WriteToPIC(&H0, dotwstart, dotwtx8, I, &H0, &H0, dotwstop, dodone)
 					Application.DoEvents()
 					ReadPIC()
-					If ReadData(1) = &HDD Then
+					If ReadData(1) = donebyte Then
 						If I = 104 Then VMONIC = 104
 						If I = 108 Then VMONIC = 108
 						If I = 106 Then IMONIC = 106
@@ -676,7 +676,7 @@ Partial Friend Class frmMain
 					End If
 				Next I
 
-				WriteToPIC(&H21, 0, 0, 0, 0, 0, 0, 0)
+				WriteToPIC(dotwstop, 0, 0, 0, 0, 0, 0, 0)
 
 			Else
 				List1.Items.Clear()
@@ -713,7 +713,7 @@ Partial Friend Class frmMain
 				' Slots fill in ascending address order, so this holds when A0, A2, A4 and A6 are
 				' the four lowest module addresses found. Devices at higher addresses do not
 				' prevent the match.
-				If I2CMod(1) = &HA0 And I2CMod(2) = &HA2 And I2CMod(3) = &HA4 And I2CMod(4) = &HA6 Then
+				If I2CMod(1) = RD29EE And I2CMod(2) = RD29 And I2CMod(3) = RD29Reg And I2CMod(4) = RD29LRAM Then
 					GroupBox2.Visible = False
 					NoModule = False
 					FModule = "HFRD-29.0"
@@ -804,21 +804,21 @@ Partial Friend Class frmMain
 
 		Dim ReadByte1 As Byte
 
-		WriteToPIC(&H0, &H65, &H0, &H0, &H0, &H0, &H0, &H2)
+		WriteToPIC(&H0, doportbread, &H0, &H0, &H0, &H0, &H0, dodone)
 		ReadPIC()
 
 		ReadByte1 = ReadData(1)
 
 		ReadPIC()
 
-		If ReadData(1) <> &HDD Then
+		If ReadData(1) <> donebyte Then
 			ReInit()
 			Exit Sub
 		End If
 
 		' The panels are hidden only on the change from present to absent, and Init runs only on
 		' the change from absent to present, so neither repeats on every tick.
-		If ReadByte1 And &H80 Then
+		If ReadByte1 And MODABS Then
 			MODABSLED.Visible = True
 
 			If NoModule = False Then
@@ -853,7 +853,7 @@ Partial Friend Class frmMain
 
 			' This reads 10 bytes from device &HA2 starting at &H24, one pair per monitor.
 			' MonToDec receives the odd-offset byte of each pair first.
-			readbuffer = readpacket(&HA2, &H24, 10)
+			readbuffer = readpacket(RD29, &H24, 10)
 
 			VCCT2 = readbuffer(0)
 			VCCT1 = readbuffer(1)
@@ -926,7 +926,7 @@ Partial Friend Class frmMain
 			'Obtains the status of the USB EVKIT Board and displays it on the form
 
 			If MyDeviceDetected = True Then
-				WriteToPIC(&H77, &H65, &H0, &H0, &H0, &H0, &H0, &H2)
+				WriteToPIC(doportaread, doportbread, &H0, &H0, &H0, &H0, &H0, dodone)
 				ReadPIC()
 				'Inputs on I/O port
 				'Read Data
@@ -939,12 +939,12 @@ Partial Friend Class frmMain
 
 				ReadPIC()
 
-				If ReadData(1) <> &HDD Then
+				If ReadData(1) <> donebyte Then
 					ReInit()
 					Exit Sub
 				End If
 
-				If ReadByte2 And &H8 Then
+				If ReadByte2 And TXENPIN Then
 					TXENABLE.Text = "TX Disabled"
 
 					TXENABLE.BackColor = System.Drawing.Color.LightCoral
@@ -955,7 +955,7 @@ Partial Friend Class frmMain
 				End If
 
 
-				If ReadByte1 And &H10 Then
+				If ReadByte1 And RS0PIN Then
 
 					RS0.Text = "RS0 - HIGH"
 					RS0.BackColor = System.Drawing.Color.LightCoral
@@ -965,7 +965,7 @@ Partial Friend Class frmMain
 				End If
 
 
-				If ReadByte2 And &H1 Then
+				If ReadByte2 And RS1PIN Then
 
 					RS1.Text = "RS1 - HIGH"
 					RS1.BackColor = System.Drawing.Color.LightCoral
@@ -975,21 +975,21 @@ Partial Friend Class frmMain
 				End If
 
 
-				If ReadByte2 And &H2 Then
+				If ReadByte2 And LOS Then
 
 					SDLED.Visible = True
 				Else
 					SDLED.Visible = False
 				End If
 
-				If ReadByte2 And &H4 Then
+				If ReadByte2 And TX_FAULT Then
 
 					TX_FAULTLED.Visible = True
 				Else
 					TX_FAULTLED.Visible = False
 				End If
 
-				If ReadByte2 And &H8 Then
+				If ReadByte2 And TXENPIN Then
 
 					TXDisLED.Visible = True
 					TXEnLED.Visible = False
@@ -1032,21 +1032,21 @@ Partial Friend Class frmMain
 			ReadByte2 = &HD2
 
 			'Initialize PIC
-			WriteToPIC(&H20, &H24, VMONIC, &H24, ReadByte1, &H24, ReadByte2, &H21)
+			WriteToPIC(dotwstart, dotwtx8, VMONIC, dotwtx8, ReadByte1, dotwtx8, ReadByte2, dotwstop)
 
 
 			ReadByte1 = &H6
 			ReadByte2 = &HD2
 
-			WriteToPIC(&H20, &H24, IMONIC, &H24, ReadByte1, &H24, ReadByte2, &H21)
+			WriteToPIC(dotwstart, dotwtx8, IMONIC, dotwtx8, ReadByte1, dotwtx8, ReadByte2, dotwstop)
 
 
 			' This sends only a status request. A reply other than &HDD resets the connection.
-			WriteToPIC(&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H2)
+			WriteToPIC(&H0, &H0, &H0, &H0, &H0, &H0, &H0, dodone)
 
 			ReadPIC()
 
-			If ReadData(1) <> &HDD Then
+			If ReadData(1) <> donebyte Then
 				ReInit()
 				Exit Sub
 			End If

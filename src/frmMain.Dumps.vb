@@ -18,7 +18,7 @@ Partial Friend Class frmMain
             MyDeviceDetected = FindTheHid()
         End If
         If MyDeviceDetected = True Then
-            StatusByte = readpacket(&HA0, &H0, Count)
+            StatusByte = readpacket(RD29EE, &H0, Count)
         End If
         ListBox1.Items.Add("Add Hex(Dec)/Data Hex(Dec)")
 
@@ -308,7 +308,7 @@ Partial Friend Class frmMain
             MyDeviceDetected = FindTheHid()
         End If
         If MyDeviceDetected = True Then
-            StatusByte = readpacket(&HA4, &H0, Count)
+            StatusByte = readpacket(RD29Reg, &H0, Count)
         End If
 
         ListBox1.Items.Add("Name/Add Hex(Dec)/Data Hex(Dec)")
@@ -331,7 +331,7 @@ Partial Friend Class frmMain
             End If
             If MyDeviceDetected = True Then
                 uCReset.BackColor = System.Drawing.Color.LightCoral
-                Call WriteToPIC(&H60, 1, 0, 0, 0, 0, 0, 0)
+                Call WriteToPIC(doportbcontrol, RESETPIN, 0, 0, 0, 0, 0, 0)
                 ' DoEvents lets the LightCoral colour paint before the one-second wait. The loop
                 ' below keeps the form responsive between the two &H60 writes.
                 System.Windows.Forms.Application.DoEvents()
@@ -342,13 +342,13 @@ Partial Friend Class frmMain
                 Loop
                 ' This is sent one second after the first &H60 write, with 255 in place of 0 and 2
                 ' as the last argument. The colour returns to LightGray only after it is sent.
-                Call WriteToPIC(&H60, 1, 255, 0, 0, 0, 0, 2)
+                Call WriteToPIC(doportbcontrol, RESETPIN, 255, 0, 0, 0, 0, dodone)
                 uCReset.BackColor = System.Drawing.Color.LightGray
 
                 ReadPIC()
                 ' Exit Sub here skips the UpdateT.Enabled = True at the end, so the timer is left
                 ' however ReInit leaves it.
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -384,7 +384,7 @@ Partial Friend Class frmMain
                     ENVALUE = &H0
                     PROG.Text = "Program"
                     PROG.BackColor = System.Drawing.Color.LightCoral
-                    Call WriteToPIC(&H60, 1, &HFF, &H60, 8, &HFF, 0, 0)
+                    Call WriteToPIC(doportbcontrol, RESETPIN, &HFF, doportbcontrol, TXENPIN, &HFF, 0, 0)
                     UpdateEVKits()
                     RS0.Enabled = False
                     RS1.Enabled = False
@@ -407,11 +407,11 @@ Partial Friend Class frmMain
                 System.Windows.Forms.Application.DoEvents()
                 ' ENVALUE is &HFF or 0 from the branch above. ReadData(1) must read &HDD after
                 ' this write, or the board is reinitialised.
-                Call WriteToPIC(&H70, &H20, ENVALUE, 0, 0, 0, 0, 2)
+                Call WriteToPIC(doportacontrol, PROGPIN, ENVALUE, 0, 0, 0, 0, dodone)
                 ReadPIC()
                 ' On this path the caption, colour and control changes above are already applied,
                 ' and the UpdateEVKits call at the end is skipped.
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -430,7 +430,7 @@ Partial Friend Class frmMain
         Dim bintodec As Byte
         bintodec = binarytodec(ByteData)
         If MyDeviceDetected = True Then
-            Call Writebyte(&HA2, &H80, bintodec)
+            Call Writebyte(RD29, &H80, bintodec)
         End If
         MsgBox("You must press reset or cycle power for settings to take effect")
     End Sub
@@ -439,7 +439,7 @@ Partial Friend Class frmMain
         ' This writes only when a device was already detected, since there is no FindTheHid call
         ' here. The message box appears either way.
         If MyDeviceDetected = True Then
-            Call Writebyte(&HA2, &H80, 24)
+            Call Writebyte(RD29, &H80, 24)
         End If
         MsgBox("You must press reset or cycle power for settings to take effect")
     End Sub
@@ -448,7 +448,7 @@ Partial Friend Class frmMain
         Dim bytedata As Integer
         Dim convbyte() As Integer
         Dim index As Integer
-        bytedata = Readbyte(&HA2, &H80)
+        bytedata = Readbyte(RD29, &H80)
         convbyte = dectobinary(bytedata)
         For index = 0 To UBound(convbyte)
         Next index
@@ -468,7 +468,7 @@ Partial Friend Class frmMain
         If MyDeviceDetected = True Then
             ' &HA2 selects the block for this dump. The EEPROM and register dumps use &HA0 and
             ' &HA4 with the same offset and count.
-            StatusByte = readpacket(&HA2, &H0, Count)
+            StatusByte = readpacket(RD29, &H0, Count)
         End If
         ListBox1.Items.Add("Add Hex(Dec)/Data Hex(Dec)")
 

@@ -10,7 +10,7 @@ Partial Friend Class frmMain
         Dim IMON(2) As Byte
         Dim IL, VL As Double
         Dim [IN], VN As Double
-        WriteToPIC(&H20, &H24, IMONIC + 1, &H28, 0, 0, &H21, &H2)
+        WriteToPIC(dotwstart, dotwtx8, IMONIC + 1, dotwread8bytes, 0, 0, dotwstop, dodone)
         ReadPIC()
         IMON(0) = CutTo2(dectobinary(ReadData(1)))
         IMON(1) = ReadData(2)
@@ -25,12 +25,12 @@ Partial Friend Class frmMain
         ' If the status in ReadData(1) is anything but &HDD, ReInit runs and the voltage readings
         ' are skipped.
         ReadPIC()
-        If ReadData(1) <> &HDD Then
+        If ReadData(1) <> donebyte Then
             ReInit()
             Exit Sub
         End If
 
-        WriteToPIC(&H20, &H24, VMONIC + 1, &H28, 0, 0, &H21, &H2)
+        WriteToPIC(dotwstart, dotwtx8, VMONIC + 1, dotwread8bytes, 0, 0, dotwstop, dodone)
         ReadPIC()
         IMON(0) = CutTo2(dectobinary(ReadData(1)))
         IMON(1) = ReadData(2)
@@ -44,7 +44,7 @@ Partial Friend Class frmMain
         VN = (0.004 * MonToDec2(IMON(0), IMON(1))) - (0.000576 * [IN])
         VTX.Text = Format(Str(VN), "fixed")
         ReadPIC()
-        If ReadData(1) <> &HDD Then
+        If ReadData(1) <> donebyte Then
             ReInit()
             Exit Sub
         End If
@@ -66,15 +66,15 @@ Partial Friend Class frmMain
 
                 ' The device is addressed as DevAdd to send the register address, then as DevAdd +
                 ' 1 for the read.
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, &H20, &H24, DevAdd + 1)
-                WriteToPIC(&H25, &H23, &H21, 0, 0, 0, 0, &H2)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, dotwstart, dotwtx8, DevAdd + 1)
+                WriteToPIC(dotwrx8, dotwnack, dotwstop, 0, 0, 0, 0, dodone)
                 ReadPIC()
                 ' The data byte is saved before the next ReadPIC, whose status replaces
                 ' ReadData(1).
                 Dim rdta As Byte = ReadData(1)
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Function
                 End If
@@ -99,13 +99,13 @@ Partial Friend Class frmMain
 
             If MyDeviceDetected = True Then
 
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, &H20, &H24, DevAdd + 1)
-                WriteToPIC(&H25, &H23, &H21, 0, 0, 0, 0, &H2)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, dotwstart, dotwtx8, DevAdd + 1)
+                WriteToPIC(dotwrx8, dotwnack, dotwstop, 0, 0, 0, 0, dodone)
                 ReadPIC()
                 Dim rdta As Byte = ReadData(1)
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Function
                 End If
@@ -130,10 +130,10 @@ Partial Friend Class frmMain
 
                 ' Device, register and data go in one frame ending in &H21. The second frame,
                 ' ending in &H2, comes before the status read.
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, &H24, Data, &H21)
-                WriteToPIC(0, 0, 0, 0, 0, 0, 0, &H2)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, dotwtx8, Data, dotwstop)
+                WriteToPIC(0, 0, 0, 0, 0, 0, 0, dodone)
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -156,10 +156,10 @@ Partial Friend Class frmMain
 
             If MyDeviceDetected = True Then
 
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, &H24, Data, &H21)
-                WriteToPIC(0, 0, 0, 0, 0, 0, 0, &H2)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, dotwtx8, Data, dotwstop)
+                WriteToPIC(0, 0, 0, 0, 0, 0, 0, dodone)
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -186,20 +186,20 @@ Partial Friend Class frmMain
             If MyDeviceDetected = False Then MyDeviceDetected = FindTheHid()
             If MyDeviceDetected = True Then
 
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, 0, 0, 0)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, 0, 0, 0)
                 ' The byte after &H27 is the count of data bytes that follow: 4 here, 2 in
                 ' cmdWrByte2_Click.
-                WriteToPIC(&H27, &H4, Data(0), Data(1), Data(2), Data(3), &H21, &H2)
+                WriteToPIC(dotwpacketwrite, &H4, Data(0), Data(1), Data(2), Data(3), dotwstop, dodone)
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
 
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd + 4, 0, 0, 0)
-                WriteToPIC(&H27, &H4, Data(4), Data(5), Data(6), Data(7), &H21, &H2)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd + 4, 0, 0, 0)
+                WriteToPIC(dotwpacketwrite, &H4, Data(4), Data(5), Data(6), Data(7), dotwstop, dodone)
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -235,9 +235,9 @@ Partial Friend Class frmMain
             If MyDeviceDetected = False Then MyDeviceDetected = FindTheHid()
             If MyDeviceDetected = True Then
 
-                WriteToPIC(&H20, &H24, DevAdd, &H24, DataAdd, &H20, &H24, DevAdd + 1)
+                WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, DataAdd, dotwstart, dotwtx8, DevAdd + 1)
                 While (intnum > 8)
-                    WriteToPIC(&H2D, 0, 0, 0, 0, 0, 0, 0)
+                    WriteToPIC(dotwread8ack, 0, 0, 0, 0, 0, 0, 0)
                     ReadPIC()
                     j = 1
                     For i = count To count + 7
@@ -250,7 +250,7 @@ Partial Friend Class frmMain
                 ' intnum is 8 here exactly when num is a nonzero multiple of 8. Otherwise it
                 ' equals RemInbyte.
                 If intnum = 8 Then
-                    WriteToPIC(&H28, &H23, &H21, 0, 0, 0, 0, &H2)
+                    WriteToPIC(dotwread8bytes, dotwnack, dotwstop, 0, 0, 0, 0, dodone)
                     ReadPIC()
                     j = 1
                     For i = count To count + 7
@@ -258,7 +258,7 @@ Partial Friend Class frmMain
                         j = j + 1
                     Next
                 Else
-                    WriteToPIC(&H26, RemInbyte, 0, &H21, 0, 0, 0, &H2)
+                    WriteToPIC(dotwpacketread, RemInbyte, 0, dotwstop, 0, 0, 0, dodone)
                     ReadPIC()
                     j = 1
                     For i = count To count + (RemInbyte) - 1
@@ -270,7 +270,7 @@ Partial Friend Class frmMain
                 End If
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Return RdByte
                 End If
@@ -313,10 +313,10 @@ Partial Friend Class frmMain
 
                 End If
 
-                WriteToPIC(&H60, 8, En, 0, 0, 0, 0, &H2)
+                WriteToPIC(doportbcontrol, TXENPIN, En, 0, 0, 0, 0, dodone)
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -353,10 +353,10 @@ Partial Friend Class frmMain
 
                 End If
 
-                WriteToPIC(&H60, 1, En, 0, 0, 0, 0, &H2)
+                WriteToPIC(doportbcontrol, RS1PIN, En, 0, 0, 0, 0, dodone)
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -393,10 +393,10 @@ Partial Friend Class frmMain
 
                 End If
 
-                WriteToPIC(&H70, &H10, En, 0, 0, 0, 0, &H2)
+                WriteToPIC(doportacontrol, RS0PIN, En, 0, 0, 0, 0, dodone)
 
                 ReadPIC()
-                If ReadData(1) <> &HDD Then
+                If ReadData(1) <> donebyte Then
                     ReInit()
                     Exit Sub
                 End If
@@ -479,7 +479,7 @@ Partial Friend Class frmMain
             If MyDeviceDetected = True Then
 
                 ' Eleven bytes starting at register &HE of device &HA2.
-                PwrCMD = readpacket(&HA2, &HE, 11)
+                PwrCMD = readpacket(RD29, &HE, 11)
                 TempB = PwrCMD(0)
                 Temperature = PwrCMD(1)
                 IRX = PwrCMD(2)
@@ -495,7 +495,7 @@ Partial Friend Class frmMain
                 ' 88 + PwrCMD(10) is passed to a Byte parameter, so a PwrCMD(10) above 167 throws
                 ' and the empty Catch ends the update. The value read is complemented: &H30 gives
                 ' &HCF.
-                BiasDAC = &HFF - Readbyte(&HA2, 88 + PwrCMD(10))
+                BiasDAC = &HFF - Readbyte(RD29, 88 + PwrCMD(10))
 
                 ITXdec = MonToDec(IRX, RSSI)
                 VDD3 = MonToDec(ITX, VTX)
@@ -525,9 +525,8 @@ Partial Friend Class frmMain
             If MyDeviceDetected = False Then MyDeviceDetected = FindTheHid()
             If MyDeviceDetected = True Then
 
-                WriteToPIC(&H70, 4, 0, 0, 0, 0, 0, 0)
-                ' 162 and 128 are &HA2 and &H80.
-                x = Readbyte(162, 128)
+                WriteToPIC(doportacontrol, 4, 0, 0, 0, 0, 0, 0)
+                x = Readbyte(RD29, &H80)
 
                 Myread = dectobinary(x)
                 For i = 0 To UBound(Myread)
@@ -586,14 +585,14 @@ Partial Friend Class frmMain
         Select Case MemCom.SelectedIndex
 
             Case Is = 0 'read
-                Return &HA0
+                Return RD29EE
             Case Is = 1 'write
-                Return &HA2
+                Return RD29
             ' Index 2 maps to &HA6 and index 3 to &HA4, not in numeric order.
             Case Is = 2 'lookup table1
-                Return &HA6
+                Return RD29LRAM
             Case Is = 3 'lookup table2
-                Return &HA4
+                Return RD29Reg
         End Select
     End Function
     Private Sub cmdWrByte_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWRByte.Click
@@ -665,10 +664,10 @@ Partial Friend Class frmMain
                 MsgBox("Error: Invalid Address for the selected table")
                 Exit Sub
             End If
-            WriteToPIC(&H20, &H24, DevAdd, &H24, HexAdd, 0, 0, 0)
-            WriteToPIC(&H27, &H2, WByte(0), WByte(1), 0, 0, &H21, &H2)
+            WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, HexAdd, 0, 0, 0)
+            WriteToPIC(dotwpacketwrite, &H2, WByte(0), WByte(1), 0, 0, dotwstop, dodone)
             ReadPIC()
-            If ReadData(1) <> &HDD Then
+            If ReadData(1) <> donebyte Then
                 ReInit()
                 Exit Sub
             End If
@@ -689,7 +688,7 @@ Partial Friend Class frmMain
             Select Case MemCom.SelectedIndex
 
                 Case Is = 0 'read
-                    DevAdd = &HA0
+                    DevAdd = RD29EE
                     Fadd = &H0
                     Ladd = &HFF
                     ADDSpace.Text = "0h to FFh"
@@ -699,7 +698,7 @@ Partial Friend Class frmMain
                     cmdWrByte2.Enabled = True
 
                 Case Is = 1 'write
-                    DevAdd = &HA2
+                    DevAdd = RD29
                     Fadd = &H0
                     Ladd = &HFF
                     ADDSpace.Text = "0h to FFh"
@@ -710,7 +709,7 @@ Partial Friend Class frmMain
 
                 ' Table 1 allows only single-byte writes, and table 2 allows no writes.
                 Case Is = 2 'lookup table1
-                    DevAdd = &HA6
+                    DevAdd = RD29LRAM
                     Fadd = &H0
                     Ladd = &HFF
                     ADDSpace.Text = "0h to FFh"
@@ -720,7 +719,7 @@ Partial Friend Class frmMain
                     cmdWrByte2.Enabled = False
 
                 Case Is = 3 'lookup table2
-                    DevAdd = &HA4
+                    DevAdd = RD29Reg
                     Fadd = &H0
                     Ladd = &HFF
                     ADDSpace.Text = "0h to FFh"
@@ -756,7 +755,7 @@ Partial Friend Class frmMain
         ' Without a device, RdByte keeps its zeroed contents, so the list shows 256 zero entries.
         If MyDeviceDetected = False Then MyDeviceDetected = FindTheHid()
         If MyDeviceDetected = True Then
-            RdByte = readpacket(&HA6, 0, num)
+            RdByte = readpacket(RD29LRAM, 0, num)
         End If
         ListBox1.Items.Add("Add Hex(Dec)/Data Hex(Dec)")
         For k As Integer = 0 To num - 1

@@ -199,19 +199,19 @@ Partial Friend Class frmMain
 	Private Sub BuffWrite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BuffWrite.Click
 		' A mode index outside 0 to 2 writes no mode byte, leaving &H21 unchanged.
 		If Mode.SelectedIndex = 0 Then
-			Writebyte(&HA2, &H21, &H0)
+			Writebyte(RD29, &H21, &H0)
 		End If
 		If Mode.SelectedIndex = 1 Then
-			Writebyte(&HA2, &H21, &H12)
+			Writebyte(RD29, &H21, &H12)
 		End If
 		If Mode.SelectedIndex = 2 Then
-			Writebyte(&HA2, &H21, &H34)
+			Writebyte(RD29, &H21, &H34)
 		End If
 		Try
 			' Address or data text outside 0 to 255 fails the conversion and goes to HandleException.
-			Writebyte(&HA2, &H1E, CByte(RADDD.Text))
-			Writebyte(&HA2, &H1F, CByte(DecVal.Text))
-			Writebyte(&HA2, &H1D, &H2C)
+			Writebyte(RD29, &H1E, CByte(RADDD.Text))
+			Writebyte(RD29, &H1F, CByte(DecVal.Text))
+			Writebyte(RD29, &H1D, &H2C)
 			Update_Registers()
 		Catch ex As Exception
 			HandleException(Me.Name, ex)
@@ -220,7 +220,7 @@ Partial Friend Class frmMain
 	Private Sub Update_Registers()
 		If MyDeviceDetected = True Then
 			Dim readData As Byte
-			readData = Readbyte(&HA2, CByte(RADDD.Text) + &H0)
+			readData = Readbyte(RD29, CByte(RADDD.Text) + &H0)
 			' Same formula as Cbox2, so the written and read-back values can be compared.
 			Cbox1.Text = Format(((2 * readData) + 20) * 0.036, "0.00")
 			RDecVal.Text = readData
@@ -238,11 +238,11 @@ Partial Friend Class frmMain
 		End If
 
 		If MyDeviceDetected = True Then
-			Bytepacket = readpacket(&HA2, 0, 23)
+			Bytepacket = readpacket(RD29, 0, 23)
 			For i = 0 To 22
 				' Byte n read from &HA2 offset n goes to &HA0 offset n + 26, so offsets 0 to 22 land
 				' at 26 to 48.
-				Writebyte(&HA0, i + 26, Bytepacket(i))
+				Writebyte(RD29EE, i + 26, Bytepacket(i))
 			Next
 		End If
 	End Sub
@@ -278,7 +278,7 @@ Partial Friend Class frmMain
 			Monitors.Visible = False
 			ModuleID.Visible = True
 
-			BPacket = readpacket(&HA0, 60, 9)
+			BPacket = readpacket(RD29EE, 60, 9)
 			' Minor is not padded: bytes 1 and 5 give "1.5", 1 and 10 give "1.10".
 			FirmV.Text = BPacket(0) & "." & BPacket(1)
 			' In Visual Basic + binds tighter than &, so the year is added before joining; a year
@@ -346,12 +346,12 @@ Partial Friend Class frmMain
 			HexAdd = CInt("&h" & Add2Byte2.Text)
 			data(0) = CInt("&h" & Data2ByteH2.Text)
 			data(1) = CInt("&h" & Data2ByteL2.Text)
-			WriteToPIC(&H20, &H24, command, &H24, HexAdd, 0, 0, 0)
-			WriteToPIC(&H27, 2, data(0), data(1), 0, 0, &H21, 2)
+			WriteToPIC(dotwstart, dotwtx8, command, dotwtx8, HexAdd, 0, 0, 0)
+			WriteToPIC(dotwpacketwrite, 2, data(0), data(1), 0, 0, dotwstop, dodone)
 			ReadPIC()
 			' ReadData is not declared in this method; any second byte other than &HDD after
 			' ReadPIC calls ReInit.
-			If ReadData(1) <> &HDD Then
+			If ReadData(1) <> donebyte Then
 				ReInit()
 				Exit Sub
 			End If
