@@ -144,9 +144,7 @@ Public Class LUTSetting
             Dim c As Double
             Dim d As Double
             Dim e1 As Double
-            Dim f As Double
             Dim valuef As Boolean
-            Dim flag2 As Boolean
             Dim comb2() As Integer
             Dim comb3() As Integer
             Dim flag1() As Boolean

@@ -69,8 +69,8 @@ Partial Friend Class frmMain
 
 		'The USB VID and PID IDs of the device
 
-		MyVendorID = CShort(Val("&h0B6A"))
-		MyProductID = CShort(Val("&h0F22"))
+		MyVendorID = &H0B6A
+		MyProductID = &H0F22
 
 		Dim Security As SECURITY_ATTRIBUTES
 		Dim HidGuid As System.Guid
@@ -87,7 +87,7 @@ Partial Friend Class frmMain
 			MyDeviceDetected = False
 
 
-			Security.lpSecurityDescriptor = CInt(0)
+			Security.lpSecurityDescriptor = 0
 			Security.bInheritHandle = CInt(True)
 			Security.nLength = Len(Security)
 
@@ -495,7 +495,6 @@ Partial Friend Class frmMain
 	''' </summary>
 	Private Sub ResetUSB()
 
-		Dim sngStartTime As Double
 		Dim sngStopTime As Double
 
 
@@ -509,9 +508,7 @@ Partial Friend Class frmMain
 			WriteToPIC(&H0, dosoftdetach, &H0, &H0, &H0, &H0, &H0, &H0)
 			'UsbReset
 
-			sngStartTime = DateAndTime.Timer
-
-			sngStopTime = sngStartTime + 1
+			sngStopTime = DateAndTime.Timer + 1
 
 			Do Until DateAndTime.Timer >= sngStopTime
 				Application.DoEvents()
@@ -525,9 +522,7 @@ Partial Friend Class frmMain
 			' later writes use newly opened handles.
 			WriteToPIC(&H0, doreset, &H0, &H0, &H0, &H0, &H0, &H0)
 
-			sngStartTime = DateAndTime.Timer
-
-			sngStopTime = sngStartTime + 1
+			sngStopTime = DateAndTime.Timer + 1
 
 			Do Until DateAndTime.Timer >= sngStopTime
 				Application.DoEvents()
@@ -541,9 +536,7 @@ Partial Friend Class frmMain
 
 		End If
 
-		sngStartTime = DateAndTime.Timer
-
-		sngStopTime = sngStartTime + 1
+		sngStopTime = DateAndTime.Timer + 1
 
 		Do Until DateAndTime.Timer >= sngStopTime
 			Application.DoEvents()
@@ -570,7 +563,6 @@ Partial Friend Class frmMain
 		Dim DALISW As Byte
 		Dim II As Integer
 		Dim DataWord As Short
-		Dim sngStopTime As Double
 
 
 		Try
@@ -1014,9 +1006,6 @@ Partial Friend Class frmMain
 	''' </summary>
 	Private Sub InitSupplyMon()
 
-
-		Dim ReadByte1, ReadByte2 As Byte
-
 		Try
 
 			VRANGEFLAG = False
@@ -1028,17 +1017,11 @@ Partial Friend Class frmMain
 
 
 
-			ReadByte1 = &H3
-			ReadByte2 = &HD2
-
 			'Initialize PIC
-			WriteToPIC(dotwstart, dotwtx8, VMONIC, dotwtx8, ReadByte1, dotwtx8, ReadByte2, dotwstop)
+			WriteToPIC(dotwstart, dotwtx8, VMONIC, dotwtx8, &H3, dotwtx8, &HD2, dotwstop)
 
 
-			ReadByte1 = &H6
-			ReadByte2 = &HD2
-
-			WriteToPIC(dotwstart, dotwtx8, IMONIC, dotwtx8, ReadByte1, dotwtx8, ReadByte2, dotwstop)
+			WriteToPIC(dotwstart, dotwtx8, IMONIC, dotwtx8, &H6, dotwtx8, &HD2, dotwstop)
 
 
 			' This sends only a status request. A reply other than &HDD resets the connection.

@@ -5,7 +5,6 @@ Partial Friend Class frmMain
 
     'Read Back USER EEPROM
     Private Sub REEPROM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles REEPROM.Click
-        Dim ToPrint, Value As String
         Dim index, Count As Integer
         Dim StatusByte() As Byte
         Count = 256
@@ -25,15 +24,12 @@ Partial Friend Class frmMain
         ' readpacket must return at least Count bytes, or this loop throws, and this handler has
         ' no Try.
         For index = 0 To Count - 1
-            Value = "          " & Hex(index) & "(" & index & "):       " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")"
-            ToPrint = Value
-            ListBox1.Items.Add(ToPrint)
+            ListBox1.Items.Add("          " & Hex(index) & "(" & index & "):       " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")")
         Next index
     End Sub
 
     'Read Back RAM Registers
     Private Sub RRegisters_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RRegisters.Click
-        Dim ToPrint, Value As String
         Dim index, Count As Integer
         Dim StatusByte() As Byte
         ' The timer stays off for the whole dump and is turned back on only after the last row is
@@ -313,9 +309,7 @@ Partial Friend Class frmMain
 
         ListBox1.Items.Add("Name/Add Hex(Dec)/Data Hex(Dec)")
         For index = 0 To Count - 1
-            Value = TextID(index) & "      " & Hex(index) & "(" & index & "):         " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")"
-            ToPrint = Value
-            ListBox1.Items.Add(ToPrint)
+            ListBox1.Items.Add(TextID(index) & "      " & Hex(index) & "(" & index & "):         " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")")
         Next index
         UpdateT.Enabled = True
     End Sub
@@ -323,7 +317,6 @@ Partial Friend Class frmMain
     'Micro_Controller_Reset
     Public Sub uCReset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles uCReset.Click
         Dim pauseTime As Double
-        Dim start As Double
         UpdateT.Enabled = False
         Try
             If MyDeviceDetected = False Then
@@ -335,8 +328,7 @@ Partial Friend Class frmMain
                 ' DoEvents lets the LightCoral colour paint before the one-second wait. The loop
                 ' below keeps the form responsive between the two &H60 writes.
                 System.Windows.Forms.Application.DoEvents()
-                start = Microsoft.VisualBasic.Timer
-                pauseTime = start + 1 ' Set duration.
+                pauseTime = Microsoft.VisualBasic.Timer + 1 ' Set duration.
                 Do While Microsoft.VisualBasic.Timer < pauseTime
                     System.Windows.Forms.Application.DoEvents() ' Yield to other processes.
                 Loop
@@ -365,7 +357,6 @@ Partial Friend Class frmMain
     Private Sub PROG_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PROG.Click
         Dim ENVALUE As Byte
         Dim pauseTime As Double
-        Dim start As Double
         Try
 
             If MyDeviceDetected = False Then
@@ -399,8 +390,7 @@ Partial Friend Class frmMain
                     GroupBox9.Visible = False
                 End If
                 System.Windows.Forms.Application.DoEvents()
-                start = Microsoft.VisualBasic.Timer
-                pauseTime = start + 0.5 ' Set duration.
+                pauseTime = Microsoft.VisualBasic.Timer + 0.5 ' Set duration.
                 ' This wait has no DoEvents, so the form does not respond for the half second.
                 Do While Microsoft.VisualBasic.Timer < pauseTime
                 Loop
@@ -455,7 +445,6 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub RUSRAM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RUSRAM.Click
-        Dim ToPrint, Value As String
         Dim index, Count As Integer
         Dim StatusByte() As Byte
         Count = 256
@@ -473,9 +462,7 @@ Partial Friend Class frmMain
         ListBox1.Items.Add("Add Hex(Dec)/Data Hex(Dec)")
 
         For index = 0 To Count - 1
-            Value = "          " & Hex(index) & "(" & index & "):       " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")"
-            ToPrint = Value
-            ListBox1.Items.Add(ToPrint)
+            ListBox1.Items.Add("          " & Hex(index) & "(" & index & "):       " & Hex(StatusByte(index)) & "(" & StatusByte(index) & ")")
         Next index
     End Sub
 

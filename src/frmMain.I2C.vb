@@ -744,7 +744,6 @@ Partial Friend Class frmMain
 
     Private Sub RLSRAM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RLSRAM.Click
 
-        Dim temp As String
         Dim RdByte() As Byte
         ListBox1.Items.Clear()
         Dim num As Integer
@@ -760,8 +759,7 @@ Partial Friend Class frmMain
         ListBox1.Items.Add("Add Hex(Dec)/Data Hex(Dec)")
         For k As Integer = 0 To num - 1
 
-            temp = "          " & Hex(k) & "(" & k & "):       " & Hex(RdByte(k)) & "(" & RdByte(k) & ")"
-            ListBox1.Items.Add(temp)
+            ListBox1.Items.Add("          " & Hex(k) & "(" & k & "):       " & Hex(RdByte(k)) & "(" & RdByte(k) & ")")
 
         Next
 

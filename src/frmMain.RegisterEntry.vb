@@ -220,12 +220,12 @@ Partial Friend Class frmMain
 	Private Sub Update_Registers()
 		If MyDeviceDetected = True Then
 			Dim readData As Byte
-			readData = Readbyte(RD29, CByte(RADDD.Text) + &H0)
+			readData = Readbyte(RD29, CByte(RADDD.Text))
 			' Same formula as Cbox2, so the written and read-back values can be compared.
 			Cbox1.Text = Format(((2 * readData) + 20) * 0.036, "0.00")
 			RDecVal.Text = readData
-			UpdateRBV(CByte(RDecVal.Text))
-			RHexVal.Text = Hex(CByte(RDecVal.Text))
+			UpdateRBV(readData)
+			RHexVal.Text = Hex(readData)
 		End If
 	End Sub
 	Private Sub Mode_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mode.SelectedIndexChanged
