@@ -1,5 +1,5 @@
 ''' <summary>
-''' J15 look-up table, and the dialog's checks.
+''' Look-up table, and the dialog's checks.
 ''' </summary>
 Public Class LookUpTableTests
 

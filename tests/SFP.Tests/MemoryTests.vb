@@ -1,5 +1,5 @@
 ''' <summary>
-''' J8 module memory, J9 other devices, J16 transfer type, and the panels' refusals.
+''' Module memory, other devices, transfer type, and the panels' refusals.
 ''' </summary>
 Public Class MemoryTests
 

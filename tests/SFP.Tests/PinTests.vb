@@ -1,5 +1,5 @@
 ''' <summary>
-''' J4 TX enable, J5 rate select, J6 reset, J7 program mode.
+''' TX enable, rate select, reset, program mode.
 ''' </summary>
 Public Class PinTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J3 poll, J17 device arrival and removal, J18 recovery.
+''' Poll, device arrival and removal, recovery.
 ''' </summary>
 Public Class PollTests
 

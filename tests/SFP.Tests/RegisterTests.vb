@@ -1,5 +1,5 @@
 ''' <summary>
-''' J13 register panel, J14 SPI boot copy, and the hex and decimal entry rules.
+''' Register panel, SPI boot copy, and the hex and decimal entry rules.
 ''' </summary>
 Public Class RegisterTests
 

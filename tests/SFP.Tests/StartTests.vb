@@ -1,5 +1,5 @@
 ''' <summary>
-''' J1 start and J2 initialise, through the program's own start.
+''' Start and initialise, through the program's own start.
 ''' </summary>
 Public Class StartTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10 monitors view, J11 memory dumps, J12 module ID: the status window.
+''' Monitors view, memory dumps, module ID: the status window.
 ''' </summary>
 Public Class StatusTests
 
