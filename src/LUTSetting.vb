@@ -144,14 +144,14 @@ Public Class LUTSetting
             Dim c As Double
             Dim d As Double
             Dim e1 As Double
-            Dim valuef As Boolean
-            Dim comb2() As Integer
-            Dim comb3() As Integer
-            Dim flag1() As Boolean
+            Dim anyClamped As Boolean
+            Dim computed() As Integer
+            Dim temperature() As Integer
+            Dim clamped() As Boolean
             Dim selindex() As Integer
             Dim totalvalues As Integer
             Dim tablechoice As Integer
-            valuef = False
+            anyClamped = False
             totalvalues = values.SelectedIndices.Count
             CALVAL.Items.Clear()
             If totalvalues < 1 Then
@@ -159,16 +159,16 @@ Public Class LUTSetting
                 Exit Sub
             Else
                 ReDim selindex(totalvalues)
-                ReDim comb3(totalvalues)
-                ReDim comb2(totalvalues)
-                ReDim flag1(totalvalues)
+                ReDim temperature(totalvalues)
+                ReDim computed(totalvalues)
+                ReDim clamped(totalvalues)
                 ReDim calvalue(totalvalues)
                 For i As Integer = 0 To totalvalues - 1
                     selindex(i) = (values.SelectedIndices.Item(i))
                     ' This is the displayed temperature for the row. For example, index 10 gives
                     ' 0C.
-                    comb3(i) = 4 * selindex(i) - 40
-                    flag1(i) = False
+                    temperature(i) = 4 * selindex(i) - 40
+                    clamped(i) = False
                 Next
             End If
             ' D and E may be left blank and are then 0. Only A, B and C are checked by
@@ -194,46 +194,46 @@ Public Class LUTSetting
                         Case 0
                             ' Assigning the Double to an Integer rounds it. A result beyond the
                             ' Integer range throws before the clamp below, and nothing is written.
-                            comb2(i) = a + comb3(i) * b
+                            computed(i) = a + temperature(i) * b
                         Case 1
                             ' The exponent is rounded with CInt, which uses banker's rounding. For
                             ' example, C = 2.5 gives X^2.
-                            comb2(i) = a + b * comb3(i) ^ CInt(c)
+                            computed(i) = a + b * temperature(i) ^ CInt(c)
                         Case 2
-                            comb2(i) = a + comb3(i) * b + comb3(i) ^ 2 * c
+                            computed(i) = a + temperature(i) * b + temperature(i) ^ 2 * c
                         Case 3
-                            comb2(i) = a + comb3(i) * b + comb3(i) ^ 2 * c + comb3(i) ^ 3 * d
+                            computed(i) = a + temperature(i) * b + temperature(i) ^ 2 * c + temperature(i) ^ 3 * d
                         Case 4
-                            comb2(i) = a + comb3(i) * b + comb3(i) ^ 2 * c + comb3(i) ^ 3 * d + comb3(i) ^ 4 * e1
+                            computed(i) = a + temperature(i) * b + temperature(i) ^ 2 * c + temperature(i) ^ 3 * d + temperature(i) ^ 4 * e1
                     End Select
                     ' Results are clamped to 0..255 so they fit in a byte. Each clamped entry is
                     ' flagged, highlighted in CALVAL and reported afterwards.
-                    If comb2(i) > 255 Then
-                        comb2(i) = 255
-                        flag1(i) = True
+                    If computed(i) > 255 Then
+                        computed(i) = 255
+                        clamped(i) = True
                     End If
-                    If comb2(i) < 0 Then comb2(i) = 0 : flag1(i) = True
+                    If computed(i) < 0 Then computed(i) = 0 : clamped(i) = True
                     ' calvalue(i) belongs to the i-th entry of values.SelectedIndices.
                     ' EQFILL_Click pairs them by the same position.
-                    calvalue(i) = comb2(i)
+                    calvalue(i) = computed(i)
                 Next
 
                 For i As Integer = 0 To totalvalues - 1
                     Select Case ComboBox1.SelectedIndex
                         Case 0
-                            CALVAL.Items.Add(Str(comb3(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Hex$(calvalue(i)) & "h")
+                            CALVAL.Items.Add(Str(temperature(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Hex$(calvalue(i)) & "h")
                         Case 1
-                            CALVAL.Items.Add(Str(comb3(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Str(calvalue(i)))
+                            CALVAL.Items.Add(Str(temperature(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Str(calvalue(i)))
                     End Select
-                    If flag1(i) = True Then
+                    If clamped(i) = True Then
                         CALVAL.SelectedIndices.Add(i)
-                        valuef = True
+                        anyClamped = True
                     End If
 
                 Next
             End If
 
-            If valuef = True Then
+            If anyClamped = True Then
                 MsgBox("Highlighted values were forced within the range: 0 to 255")
             End If
 
@@ -273,16 +273,16 @@ Public Class LUTSetting
             Dim i As Integer
             Dim charvalue As String
             Dim OK As Boolean
-            Dim value2 As Integer
+            Dim length As Integer
             a = CType(sender, TextBox).Text
-            value2 = Len(a)
+            length = Len(a)
             OK = False
             Dim valid As Boolean = True
             Dim comma As Boolean = False
             ' Any disallowed character clears the whole box. A "-" is allowed only in the first
             ' position, and "." only once. Clearing the text raises this handler again with an
             ' empty string, which passes.
-            For i = 1 To value2
+            For i = 1 To length
                 charvalue = Mid$(a, i, 1)
                 OK = IsNumeric(charvalue)
                 If (charvalue = "." And comma = False) Then OK = True : comma = True
@@ -349,7 +349,7 @@ Public Class LUTSetting
             Dim count As Integer
             Dim addresses() As Byte
             Dim i As Integer
-            Dim value2 As Byte
+            Dim fillValue As Byte
             Dim total As Integer = UBound(Lookup)
             count = values.SelectedIndices.Count
             If count = 0 Then
@@ -363,13 +363,13 @@ Public Class LUTSetting
                 If RadioButton1.Checked = False Then
                     ' In decimal mode the text is converted straight to a Byte.
                     ' TextBox1_TextChanged has already capped it at 255.
-                    value2 = TextBox1.Text
-                Else : value2 = CByte("&h" & TextBox1.Text)
+                    fillValue = TextBox1.Text
+                Else : fillValue = CByte("&h" & TextBox1.Text)
                 End If
                 ReDim addresses(count)
                 For i = 0 To count - 1
                     addresses(i) = values.SelectedIndices(i)
-                    SFP_.frmMain.Writebyte(RD29EE, addresses(i), value2)
+                    SFP_.frmMain.Writebyte(RD29EE, addresses(i), fillValue)
                     'value set
                 Next
                 ReadValues()

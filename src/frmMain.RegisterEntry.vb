@@ -219,13 +219,13 @@ Partial Friend Class frmMain
 	End Sub
 	Private Sub Update_Registers()
 		If MyDeviceDetected = True Then
-			Dim readData As Byte
-			readData = Readbyte(RD29, CByte(RADDD.Text))
+			Dim RegValue As Byte
+			RegValue = Readbyte(RD29, CByte(RADDD.Text))
 			' Same formula as Cbox2, so the written and read-back values can be compared.
-			Cbox1.Text = Format(((2 * readData) + 20) * 0.036, "0.00")
-			RDecVal.Text = readData
-			UpdateRBV(readData)
-			RHexVal.Text = Hex(readData)
+			Cbox1.Text = Format(((2 * RegValue) + 20) * 0.036, "0.00")
+			RDecVal.Text = RegValue
+			UpdateRBV(RegValue)
+			RHexVal.Text = Hex(RegValue)
 		End If
 	End Sub
 	Private Sub Mode_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mode.SelectedIndexChanged
@@ -300,53 +300,53 @@ Partial Friend Class frmMain
 	End Sub
 
 	Private Sub cmdRD2Byte_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRD2Byte.Click
-		Dim command As Byte
+		Dim DevAdd As Byte
 		Try
 			PWRCHECK()
 			HexAdd = CInt("&h" & ByteAdd2.Text)
 			' With no item selected the text is just "&h", the conversion fails and
 			' HandleException receives it.
-			command = CByte("&h" & MemCom2.SelectedItem)
-			ByteData2.Text = Hex(ReadbyteTurbo(command, HexAdd))
+			DevAdd = CByte("&h" & MemCom2.SelectedItem)
+			ByteData2.Text = Hex(ReadbyteTurbo(DevAdd, HexAdd))
 		Catch ex As Exception
 			HandleException(Me.Name, ex)
 		End Try
 	End Sub
 	Private Sub cmdWR2Byte_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWR2Byte.Click
-		Dim command As Byte
+		Dim DevAdd As Byte
 		Try
 			HexAdd = CInt("&h" & ByteAdd2.Text)
 			HexData = CInt("&h" & ByteData2.Text)
-			command = CByte("&h" & MemCom2.SelectedItem)
-			WritebyteTurbo(command, HexAdd, HexData)
+			DevAdd = CByte("&h" & MemCom2.SelectedItem)
+			WritebyteTurbo(DevAdd, HexAdd, HexData)
 		Catch ex As Exception
 			HandleException(Me.Name, ex)
 		End Try
 	End Sub
 	Private Sub cmdRd2Byte2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRd2Byte2.Click
-		Dim command As Byte
-		Dim ReadData(2) As Byte
+		Dim DevAdd As Byte
+		Dim RDByte(2) As Byte
 		' The timer is enabled even when the read below fails.
 		UpdateT.Enabled = True
 		Try
 			HexAdd = CInt("&h" & Add2Byte2.Text)
-			command = CByte("&h" & MemCom2.SelectedItem)
-			ReadData = readpacket(command, HexAdd, 2)
-			Data2ByteH2.Text = Hex(ReadData(0))
-			Data2ByteL2.Text = Hex(ReadData(1))
+			DevAdd = CByte("&h" & MemCom2.SelectedItem)
+			RDByte = readpacket(DevAdd, HexAdd, 2)
+			Data2ByteH2.Text = Hex(RDByte(0))
+			Data2ByteL2.Text = Hex(RDByte(1))
 		Catch ex As Exception
 			HandleException(Me.Name, ex)
 		End Try
 	End Sub
 	Private Sub cmdWR2Byte2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWR2Byte2.Click
-		Dim command As Byte
+		Dim DevAdd As Byte
 		Dim data(2) As Byte
 		Try
-			command = CByte("&h" & MemCom2.SelectedItem)
+			DevAdd = CByte("&h" & MemCom2.SelectedItem)
 			HexAdd = CInt("&h" & Add2Byte2.Text)
 			data(0) = CInt("&h" & Data2ByteH2.Text)
 			data(1) = CInt("&h" & Data2ByteL2.Text)
-			WriteToPIC(dotwstart, dotwtx8, command, dotwtx8, HexAdd, 0, 0, 0)
+			WriteToPIC(dotwstart, dotwtx8, DevAdd, dotwtx8, HexAdd, 0, 0, 0)
 			WriteToPIC(dotwpacketwrite, 2, data(0), data(1), 0, 0, dotwstop, dodone)
 			ReadPIC()
 			' ReadData is not declared in this method; any second byte other than &HDD after
