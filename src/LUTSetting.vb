@@ -47,9 +47,9 @@ Public Class LUTSetting
             For i As Integer = 0 To UBound(Lookup) - 1
                 Select Case ComboBox1.SelectedIndex
                     Case 0
-                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Hex$(i) & "h" & Chr(9) & Hex$(Lookup(i)) & "h")
+                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & vbTab & Hex$(i) & "h" & vbTab & Hex$(Lookup(i)) & "h")
                     Case 1
-                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & Chr(9) & Str(i) & Chr(9) & Str(Lookup(i)))
+                        values.Items.Add(Chr(32) & Chr(32) & Str(-40 + 4 * i) & "C" & vbTab & Str(i) & vbTab & Str(Lookup(i)))
                 End Select
             Next
 
@@ -221,9 +221,9 @@ Public Class LUTSetting
                 For i As Integer = 0 To totalvalues - 1
                     Select Case ComboBox1.SelectedIndex
                         Case 0
-                            CALVAL.Items.Add(Str(temperature(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Hex$(calvalue(i)) & "h")
+                            CALVAL.Items.Add(Str(temperature(i)) & vbTab & Str(calvalue(i)) & vbTab & Hex$(calvalue(i)) & "h")
                         Case 1
-                            CALVAL.Items.Add(Str(temperature(i)) & Chr(9) & Str(calvalue(i)) & Chr(9) & Str(calvalue(i)))
+                            CALVAL.Items.Add(Str(temperature(i)) & vbTab & Str(calvalue(i)) & vbTab & Str(calvalue(i)))
                     End Select
                     If clamped(i) = True Then
                         CALVAL.SelectedIndices.Add(i)

@@ -693,9 +693,7 @@ Partial Friend Class frmMain
 				mString = "Module I2C Device(s):"
 				For I = 1 To 19
 					If I2CMod(I) <> 255 Then
-						' Addresses are at most 198, so CByte cannot overflow. For example, 160
-						' shows as A0.
-						mString = mString & " " & Hex(CByte(I2CMod(I)))
+						mString = mString & " " & Hex(I2CMod(I))
 					End If
 				Next I
 				List1.Items.Add(mString)
@@ -726,7 +724,7 @@ Partial Friend Class frmMain
 					MemCom2.Items.Clear()
 					For I = 1 To 19
 						If I2CMod(I) <> 255 Then
-							MemCom2.Items.Add(Hex(CByte(I2CMod(I))))
+							MemCom2.Items.Add(Hex(I2CMod(I)))
 							GroupBox2.Visible = True
 							MemCom2.SelectedIndex = 0
 						End If
